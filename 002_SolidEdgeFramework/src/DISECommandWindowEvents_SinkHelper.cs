@@ -154,5 +154,10 @@ namespace SolidEdgeFramework
 			typeof(object).GetMethod("Finalize", global::System.Reflection.BindingFlags.Instance | global::System.Reflection.BindingFlags.NonPublic).Invoke((object)(this), null);
 			global::System.GC.SuppressFinalize((object)(this));
 		}
+
+		~DISECommandWindowEvents_EventProvider()
+		{
+			EventProviderFinalizer.UnadviseAll(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers, sinkHelper => ((DISECommandWindowEvents_SinkHelper)sinkHelper).m_dwCookie);
+		}
 	}
 }

@@ -98,6 +98,11 @@ namespace SolidEdgeFramework
             Finalize();
             GC.SuppressFinalize(this);
         }
+
+        public void Finalize()
+        {
+            EventProviderFinalizer.UnadviseAll(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers, sinkHelper => ((ISEApplicationV8AfterDocumentOpenEvent_SinkHelper)sinkHelper).m_dwCookie);
+        }
     }
 }
 #pragma warning restore CS1591

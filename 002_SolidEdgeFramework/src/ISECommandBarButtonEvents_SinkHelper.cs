@@ -324,5 +324,10 @@ namespace SolidEdgeFramework
 			typeof(object).GetMethod("Finalize", global::System.Reflection.BindingFlags.Instance | global::System.Reflection.BindingFlags.NonPublic).Invoke((object)(this), null);
 			global::System.GC.SuppressFinalize((object)(this));
 		}
+
+		~ISECommandBarButtonEvents_EventProvider()
+		{
+			EventProviderFinalizer.UnadviseAll(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers, sinkHelper => ((ISECommandBarButtonEvents_SinkHelper)sinkHelper).m_dwCookie);
+		}
 	}
 }

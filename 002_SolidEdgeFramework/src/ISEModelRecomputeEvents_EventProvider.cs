@@ -356,6 +356,11 @@ namespace SolidEdgeFramework
             Finalize();
             GC.SuppressFinalize(this);
         }
+
+        public void Finalize()
+        {
+            EventProviderFinalizer.UnadviseAll(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers, sinkHelper => ((ISEModelRecomputeEvents_SinkHelper)sinkHelper).m_dwCookie);
+        }
     }
 }
 #pragma warning restore CS1591

@@ -224,6 +224,11 @@ namespace SolidEdgeFramework
             GC.SuppressFinalize(this);
         }
 
+        public void Finalize()
+        {
+            EventProviderFinalizer.UnadviseAll(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers, sinkHelper => ((ISEViewEvents_SinkHelper)sinkHelper).m_dwCookie);
+        }
+
         private System.Collections.ArrayList m_aEventSinkHelpers;
         private IConnectionPointContainer m_ConnectionPointContainer;
         private IConnectionPoint m_ConnectionPoint;

@@ -22,54 +22,6 @@ namespace SolidEdgeFramework
     //  provides add_EventName/remove_EventName methods.
     // 
 
-    //============================================================================
-    //  ISECommandWindowEvents_SinkHelper
-    // 
-    //  Implementation of the ISECommandWindowEvents dispatch interface.
-
-    [ClassInterface(ClassInterfaceType.None)]
-    [TypeLibType(TypeLibTypeFlags.FHidden)]
-
-    public sealed class ISECommandWindowEvents_SinkHelper : ISECommandWindowEvents
-    {  
-        //============================================================================
-        // ISECommandWindowEvents_SinkHelper data members
-
-        //
-        // Member variables
-        //
-
-        public ISECommandWindowEvents_WindowProcEventHandler m_WindowProcDelegate;
-
-        /// <summary>
-        /// Key that Advise returned for this sink. Unadvise needs the same value, so it must not
-        /// change after registration. It stays 0 until the provider stores it.
-        /// </summary>
-        public int m_dwCookie;
-
-        //============================================================================
-        // ISECommandWindowEvents_SinkHelper member functions
-
-
-        #region ISECommandWindowEvents Members
-
-        //
-        // ISECommandWindowEvents implementation.
-        // 
-        public int WindowProc(int Msg, ref short wParam, ref int lParam)
-        {
-            // With no delegate attached, the sink still answers the call and returns 0. wParam and
-            // lParam are passed by reference, so any value the handler writes goes back to the
-            // caller.
-            if (m_WindowProcDelegate != null)
-                return m_WindowProcDelegate(Msg, ref wParam, ref lParam);
-            else
-                return default(int);
-        }
-
-        #endregion
-
-    }
 
 
     //============================================================================

@@ -120,7 +120,7 @@ namespace SolidEdgeFramework
     ///</summary>
     [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
     [CLSCompliant(false)]
-    [Guid("A014C56B-D199-4A33-8C5D-43ADA868B969")]
+    [Guid("90223887-09CD-11D1-BA07-080036230602")]
     public interface ISEApplicationEvents
     {
         
@@ -231,6 +231,54 @@ namespace SolidEdgeFramework
         ///</summary>
         [DispId(18)]
         void AfterFlushEvents();
+
+        [DispId(19)]
+        void AfterActiveDocumentChange(object Document);
+
+        [DispId(20)]
+        void AfterCommandRun(int CommandID);
+
+        [DispId(21)]
+        void AfterDocumentOpen(object Document);
+
+        [DispId(22)]
+        void AfterDocumentPrint(object Document);
+
+        [DispId(23)]
+        void AfterDocumentSave(object Document);
+
+        [DispId(24)]
+        void AfterEnvironmentActivate(object Environment);
+
+        [DispId(25)]
+        void AfterNewDocumentOpen(object Document);
+
+        [DispId(26)]
+        void AfterNewWindow(object Window);
+
+        [DispId(27)]
+        void AfterWindowActivate(object Window);
+
+        [DispId(28)]
+        void BeforeCommandRun(int CommandID);
+
+        [DispId(29)]
+        void BeforeDocumentClose(object Document);
+
+        [DispId(30)]
+        void BeforeDocumentPrint(object Document);
+
+        [DispId(31)]
+        void BeforeEnvironmentDeactivate(object Environment);
+
+        [DispId(32)]
+        void BeforeWindowDeactivate(object Window);
+
+        [DispId(33)]
+        void BeforeQuit();
+
+        [DispId(34)]
+        void BeforeDocumentSave(object Document);
     }
 
 
@@ -239,7 +287,7 @@ namespace SolidEdgeFramework
     ///</summary>
     [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
     [CLSCompliant(false)]
-    [Guid("BC015D1D-FF50-461D-A5B4-317E34B99090")]
+    [Guid("ECC667A1-A4AA-11D1-AECC-08003616CE02")]
     public interface ISEFileUIEvents
     {
 
@@ -247,37 +295,37 @@ namespace SolidEdgeFramework
         ///_FileUIEvents.OnFileOpenUI
         ///</summary>
         [DispId(1)]
-        void OnFileOpenUI(out string FileName);
+        void OnFileOpenUI(ref string Cancel, ref string NextCommand);
 
         /// <summary>
         ///_FileUIEvents.OnFileSaveAsUI
         ///</summary>
         [DispId(3)]
-        void OnFileSaveAsUI(out string FileName);
+        void OnFileSaveAsUI(ref string Cancel, ref string NextCommand);
 
         /// <summary>
         ///_FileUIEvents.OnFileNewUI
         ///</summary>
         [DispId(4)]
-        void OnFileNewUI(out string TemplateName);
+        void OnFileNewUI(ref string Cancel, ref string NextCommand);
 
         /// <summary>
         ///_FileUIEvents.OnFileSaveAsImageUI
         ///</summary>
         [DispId(5)]
-        void OnFileSaveAsImageUI(out string FileName);
+        void OnFileSaveAsImageUI(ref string Cancel, ref string NextCommand, ref int Width, ref int Height, ref SeImageQualityType ImageQualityType);
 
         /// <summary>
         ///_FileUIEvents.OnPlacePartUI
         ///</summary>
         [DispId(6)]
-        void OnPlacePartUI(out string PartName);
+        void OnPlacePartUI(ref string Cancel, ref string NextCommand);
 
         /// <summary>
         ///_FileUIEvents.OnCreateInPlacePartUI
         ///</summary>
         [DispId(7)]
-        void OnCreateInPlacePartUI(ref string TemplateName, ref string ClassName);
+        void OnCreateInPlacePartUI(ref string Cancel, ref string NextCommand, ref string FullDocName);
     }
 
     /// <summary>
@@ -285,6 +333,7 @@ namespace SolidEdgeFramework
     ///</summary>
     [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
     [CLSCompliant(false)]
+    [ComEventInterface(typeof(ISEFileUIEvents), typeof(ISEFileUIEvents_EventProvider))]
     public interface ISEFileUIEvents_Event
     {
 
@@ -507,29 +556,29 @@ namespace SolidEdgeFramework
     public delegate void ISEApplicationEvents_UndoEventHandler();
 
     /// <summary>
-    /// FileName is out, so the handler must assign it on every path. The int return is what the
-    /// delegate reports back.
+    /// Cancel and NextCommand are out, so the handler must assign them on every path. What it
+    /// assigns goes back to the host through the sink's ref arguments.
     /// </summary>
     [CLSCompliant(false)]
-    public delegate int ISEFileUIEvents_OnFileOpenUIEventHandler([Out] out string FileName);
+    public delegate void ISEFileUIEvents_OnFileOpenUIEventHandler([Out] out string Cancel, [Out] out string NextCommand);
 
     [CLSCompliant(false)]
-    public delegate int ISEFileUIEvents_OnFileSaveAsUIEventHandler([Out] out string FileName);
+    public delegate void ISEFileUIEvents_OnFileSaveAsUIEventHandler([Out] out string Cancel, [Out] out string NextCommand);
 
     [CLSCompliant(false)]
-    public delegate int ISEFileUIEvents_OnFileNewUIEventHandler([Out] out string TemplateName);
+    public delegate void ISEFileUIEvents_OnFileNewUIEventHandler([Out] out string Cancel, [Out] out string NextCommand);
 
     [CLSCompliant(false)]
-    public delegate int ISEFileUIEvents_OnFileSaveAsImageUIEventHandler([Out] out string FileName);
+    public delegate void ISEFileUIEvents_OnFileSaveAsImageUIEventHandler([Out] out string Cancel, [Out] out string NextCommand, [In, Out] ref int Width, [In, Out] ref int Height, [In, Out] ref SeImageQualityType ImageQualityType);
 
     [CLSCompliant(false)]
-    public delegate int ISEFileUIEvents_OnPlacePartUIEventHandler([Out] out string PartName);
+    public delegate void ISEFileUIEvents_OnPlacePartUIEventHandler([Out] out string Cancel, [Out] out string NextCommand);
 
     /// <summary>
-    /// Both strings are In/Out. The handler sees the incoming values and may replace either one.
+    /// All three strings are out. The handler must assign each of them.
     /// </summary>
     [CLSCompliant(false)]
-    public delegate int ISEFileUIEvents_OnCreateInPlacePartUIEventHandler([In, Out] ref string TemplateName, [In, Out] ref string ClassName);
+    public delegate void ISEFileUIEvents_OnCreateInPlacePartUIEventHandler([Out] out string Cancel, [Out] out string NextCommand, [Out] out string FullDocName);
 
     /// <summary>
     ///ISEFileUIEvents
@@ -943,6 +992,11 @@ namespace SolidEdgeFramework
             this.Finalize();
             System.GC.SuppressFinalize(this);
         }
+
+        public void Finalize()
+        {
+            EventProviderFinalizer.UnadviseAll(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers, sinkHelper => ((ISEFileUIEvents_SinkHelper)sinkHelper).m_dwCookie);
+        }
         #endregion
     }
 
@@ -1098,6 +1152,11 @@ namespace SolidEdgeFramework
             this.Finalize();
             System.GC.SuppressFinalize(this);
         }
+
+        public void Finalize()
+        {
+            EventProviderFinalizer.UnadviseAll(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers, sinkHelper => ((ISEApplicationWindowEvents_SinkHelper)sinkHelper).m_dwCookie);
+        }
         #endregion
     }
 
@@ -1245,6 +1304,11 @@ namespace SolidEdgeFramework
             this.Finalize();
             System.GC.SuppressFinalize(this);
         }
+
+        public void Finalize()
+        {
+            EventProviderFinalizer.UnadviseAll(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers, sinkHelper => ((ISEShortCutMenuEvents_SinkHelper)sinkHelper).m_dwCookie);
+        }
         #endregion
     }
 
@@ -1391,6 +1455,11 @@ namespace SolidEdgeFramework
             this.Finalize();
             System.GC.SuppressFinalize(this);
         }
+
+        public void Finalize()
+        {
+            EventProviderFinalizer.UnadviseAll(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers, sinkHelper => ((ISENewFileUIEvents_SinkHelper)sinkHelper).m_dwCookie);
+        }
         #endregion
     }
 
@@ -1530,6 +1599,11 @@ namespace SolidEdgeFramework
         {
             this.Finalize();
             System.GC.SuppressFinalize(this);
+        }
+
+        public void Finalize()
+        {
+            EventProviderFinalizer.UnadviseAll(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers, sinkHelper => ((ISEDrawingViewEvents_SinkHelper)sinkHelper).m_dwCookie);
         }
         #endregion
     }

@@ -1300,6 +1300,11 @@ namespace SolidEdgeFramework
             // stays registered for finalization.
             GC.SuppressFinalize(this);
         }
+
+        public void Finalize()
+        {
+            EventProviderFinalizer.UnadviseAll(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers, sinkHelper => ((ISEApplicationEvents_SinkHelper)sinkHelper).m_dwCookie);
+        }
     }
 }
 #pragma warning restore CS0108

@@ -286,6 +286,11 @@ namespace SolidEdgeFramework {
             this.Finalize();
             System.GC.SuppressFinalize(this);
         }
+
+        public void Finalize()
+        {
+            EventProviderFinalizer.UnadviseAll(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers, sinkHelper => ((ISEAddInEvents_SinkHelper)sinkHelper).m_dwCookie);
+        }
     }
     
     /// <summary>
@@ -471,6 +476,11 @@ namespace SolidEdgeFramework {
         public void Dispose() {
             this.Finalize();
             System.GC.SuppressFinalize(this);
+        }
+
+        public void Finalize()
+        {
+            EventProviderFinalizer.UnadviseAll(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers, sinkHelper => ((ISEECEvents_SinkHelper)sinkHelper).m_dwCookie);
         }
     }
     

@@ -18,6 +18,11 @@ namespace SolidEdgeFramework
             GC.SuppressFinalize(this);
         }
 
+        public void Finalize()
+        {
+            EventProviderFinalizer.UnadviseAll(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers, sinkHelper => ((ISEAddInEdgeBarEvents_SinkHelper)sinkHelper).m_dwCookie);
+        }
+
         /// <summary>
         /// Looks up the connection point for this event interface and starts an empty helper list.
         /// It is called only while m_ConnectionPoint is null.
@@ -370,6 +375,11 @@ namespace SolidEdgeFramework
         {
             this.Finalize();
             GC.SuppressFinalize(this);
+        }
+
+        public void Finalize()
+        {
+            EventProviderFinalizer.UnadviseAll(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers, sinkHelper => ((ISECommandEvents_SinkHelper)sinkHelper).m_dwCookie);
         }
 
         /// <summary>
@@ -881,6 +891,11 @@ namespace SolidEdgeFramework
         {
             this.Finalize();
             GC.SuppressFinalize(this);
+        }
+
+        public void Finalize()
+        {
+            EventProviderFinalizer.UnadviseAll(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers, sinkHelper => ((DISECommandBarButtonEvents_SinkHelper)sinkHelper).m_dwCookie);
         }
 
         /// <summary>

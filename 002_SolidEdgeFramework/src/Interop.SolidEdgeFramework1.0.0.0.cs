@@ -280,6 +280,11 @@ namespace SolidEdgeFramework
             // here.
             System.GC.SuppressFinalize(this);
         }
+
+        public void Finalize()
+        {
+            EventProviderFinalizer.UnadviseAll(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers, sinkHelper => ((ISEFeatureLibraryEvents_SinkHelper)sinkHelper).m_dwCookie);
+        }
     }
     
     /// <summary>
@@ -575,6 +580,11 @@ namespace SolidEdgeFramework
         {
             Finalize();
             System.GC.SuppressFinalize(this);
+        }
+
+        public void Finalize()
+        {
+            EventProviderFinalizer.UnadviseAll(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers, sinkHelper => ((DISEViewEvents_SinkHelper)sinkHelper).m_dwCookie);
         }
     }
     
@@ -937,6 +947,11 @@ namespace SolidEdgeFramework
             Finalize();
             System.GC.SuppressFinalize(this);
         }
+
+        public void Finalize()
+        {
+            EventProviderFinalizer.UnadviseAll(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers, sinkHelper => ((ISEhDCDisplayEvents_SinkHelper)sinkHelper).m_dwCookie);
+        }
     }
     
     /// <summary>
@@ -1071,6 +1086,11 @@ namespace SolidEdgeFramework
         {
             Finalize();
             System.GC.SuppressFinalize(this);
+        }
+
+        public void Finalize()
+        {
+            EventProviderFinalizer.UnadviseAll(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers, sinkHelper => ((ISEPartsListEvents_SinkHelper)sinkHelper).m_dwCookie);
         }
     }
 }

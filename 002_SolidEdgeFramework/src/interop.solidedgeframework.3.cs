@@ -402,6 +402,11 @@ namespace SolidEdgeFramework
             Finalize();
             GC.SuppressFinalize(this);
         }
+
+        public void Finalize()
+        {
+            EventProviderFinalizer.UnadviseAll(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers, sinkHelper => ((ISEDividePartEvents_SinkHelper)sinkHelper).m_dwCookie);
+        }
     }
 
     /// <summary>
@@ -631,6 +636,11 @@ namespace SolidEdgeFramework
         {
             Finalize();
             GC.SuppressFinalize(this);
+        }
+
+        public void Finalize()
+        {
+            EventProviderFinalizer.UnadviseAll(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers, sinkHelper => ((DISEApplicationWindowEvents_SinkHelper)sinkHelper).m_dwCookie);
         }
     }
 
@@ -1235,6 +1245,11 @@ namespace SolidEdgeFramework
         {
             Finalize();
             GC.SuppressFinalize(this);
+        }
+
+        public void Finalize()
+        {
+            EventProviderFinalizer.UnadviseAll(this, ref m_ConnectionPoint, ref m_aEventSinkHelpers, sinkHelper => ((DISEFileUIEvents_SinkHelper)sinkHelper).m_dwCookie);
         }
     }
 

@@ -13,7 +13,7 @@ using System.Reflection;
 [assembly: System.Reflection.AssemblyCompanyAttribute("SolidEdgeFramework")]
 [assembly: System.Reflection.AssemblyConfigurationAttribute("Debug")]
 [assembly: System.Reflection.AssemblyFileVersionAttribute("1.0.0.0")]
-[assembly: System.Reflection.AssemblyInformationalVersionAttribute("1.0.0+fa5d307c6ba47ebcc88f1685e35192adbbae83f0")]
+[assembly: System.Reflection.AssemblyInformationalVersionAttribute("1.0.0+de5048fd875cbe9de79ed93d36849627d6a67953")]
 [assembly: System.Reflection.AssemblyProductAttribute("SolidEdgeFramework")]
 [assembly: System.Reflection.AssemblyTitleAttribute("SolidEdgeFramework")]
 [assembly: System.Reflection.AssemblyVersionAttribute("1.0.0.0")]
