@@ -498,100 +498,100 @@ namespace SolidEdgeFramework
     [ComEventInterface(typeof(ISEApplicationEvents), typeof(ISEApplicationEvents_EventProvider))]
     public interface ISEApplicationEvents_Event
     {
-        [DispId(1)]
+        [DispId(19)]
         void add_AfterActiveDocumentChange(ISEApplicationEvents_AfterActiveDocumentChangeEventHandler handler);
 
-        [DispId(1)]
+        [DispId(19)]
         void remove_AfterActiveDocumentChange(ISEApplicationEvents_AfterActiveDocumentChangeEventHandler handler);
 
-        [DispId(2)]
+        [DispId(20)]
         void add_AfterCommandRun(ISEApplicationEvents_AfterCommandRunEventHandler handler);
 
-        [DispId(2)]
+        [DispId(20)]
         void remove_AfterCommandRun(ISEApplicationEvents_AfterCommandRunEventHandler handler);
 
-        [DispId(3)]
+        [DispId(21)]
         void add_AfterDocumentOpen(ISEApplicationEvents_AfterDocumentOpenEventHandler handler);
 
-        [DispId(3)]
+        [DispId(21)]
         void remove_AfterDocumentOpen(ISEApplicationEvents_AfterDocumentOpenEventHandler handler);
 
-        [DispId(4)]
+        [DispId(22)]
         void add_AfterDocumentPrint(ISEApplicationEvents_AfterDocumentPrintEventHandler handler);
 
-        [DispId(4)]
+        [DispId(22)]
         void remove_AfterDocumentPrint(ISEApplicationEvents_AfterDocumentPrintEventHandler handler);
 
-        [DispId(5)]
+        [DispId(23)]
         void add_AfterDocumentSave(ISEApplicationEvents_AfterDocumentSaveEventHandler handler);
 
-        [DispId(5)]
+        [DispId(23)]
         void remove_AfterDocumentSave(ISEApplicationEvents_AfterDocumentSaveEventHandler handler);
 
-        [DispId(6)]
+        [DispId(24)]
         void add_AfterEnvironmentActivate(ISEApplicationEvents_AfterEnvironmentActivateEventHandler handler);
 
-        [DispId(6)]
+        [DispId(24)]
         void remove_AfterEnvironmentActivate(ISEApplicationEvents_AfterEnvironmentActivateEventHandler handler);
 
-        [DispId(7)]
+        [DispId(25)]
         void add_AfterNewDocumentOpen(ISEApplicationEvents_AfterNewDocumentOpenEventHandler handler);
 
-        [DispId(7)]
+        [DispId(25)]
         void remove_AfterNewDocumentOpen(ISEApplicationEvents_AfterNewDocumentOpenEventHandler handler);
 
-        [DispId(8)]
+        [DispId(26)]
         void add_AfterNewWindow(ISEApplicationEvents_AfterNewWindowEventHandler handler);
 
-        [DispId(8)]
+        [DispId(26)]
         void remove_AfterNewWindow(ISEApplicationEvents_AfterNewWindowEventHandler handler);
 
-        [DispId(9)]
+        [DispId(27)]
         void add_AfterWindowActivate(ISEApplicationEvents_AfterWindowActivateEventHandler handler);
 
-        [DispId(9)]
+        [DispId(27)]
         void remove_AfterWindowActivate(ISEApplicationEvents_AfterWindowActivateEventHandler handler);
 
-        [DispId(10)]
+        [DispId(28)]
         void add_BeforeCommandRun(ISEApplicationEvents_BeforeCommandRunEventHandler handler);
 
-        [DispId(10)]
+        [DispId(28)]
         void remove_BeforeCommandRun(ISEApplicationEvents_BeforeCommandRunEventHandler handler);
 
-        [DispId(11)]
+        [DispId(29)]
         void add_BeforeDocumentClose(ISEApplicationEvents_BeforeDocumentCloseEventHandler handler);
 
-        [DispId(11)]
+        [DispId(29)]
         void remove_BeforeDocumentClose(ISEApplicationEvents_BeforeDocumentCloseEventHandler handler);
 
-        [DispId(12)]
+        [DispId(30)]
         void add_BeforeDocumentPrint(ISEApplicationEvents_BeforeDocumentPrintEventHandler handler);
 
-        [DispId(12)]
+        [DispId(30)]
         void remove_BeforeDocumentPrint(ISEApplicationEvents_BeforeDocumentPrintEventHandler handler);
 
-        [DispId(13)]
+        [DispId(31)]
         void add_BeforeEnvironmentDeactivate(ISEApplicationEvents_BeforeEnvironmentDeactivateEventHandler handler);
 
-        [DispId(13)]
+        [DispId(31)]
         void remove_BeforeEnvironmentDeactivate(ISEApplicationEvents_BeforeEnvironmentDeactivateEventHandler handler);
 
-        [DispId(14)]
+        [DispId(32)]
         void add_BeforeWindowDeactivate(ISEApplicationEvents_BeforeWindowDeactivateEventHandler handler);
 
-        [DispId(14)]
+        [DispId(32)]
         void remove_BeforeWindowDeactivate(ISEApplicationEvents_BeforeWindowDeactivateEventHandler handler);
 
-        [DispId(15)]
+        [DispId(33)]
         void add_BeforeQuit(ISEApplicationEvents_BeforeQuitEventHandler handler);
 
-        [DispId(15)]
+        [DispId(33)]
         void remove_BeforeQuit(ISEApplicationEvents_BeforeQuitEventHandler handler);
 
-        [DispId(16)]
+        [DispId(34)]
         void add_BeforeDocumentSave(ISEApplicationEvents_BeforeDocumentSaveEventHandler handler);
 
-        [DispId(16)]
+        [DispId(34)]
         void remove_BeforeDocumentSave(ISEApplicationEvents_BeforeDocumentSaveEventHandler handler);
     }
 
