@@ -320,7 +320,7 @@ Module ModAlgemeen
             For laag = 1 To aantal_lagen
                 If laag <> aantal_lagen Then
                     ' The Default layer is never deleted, even when it is empty.
-                    If LayerNamen.Item(aantal_lagen - laag).Name = "Default" Then GoTo overslaan
+                    If LayerNamen.Item(aantal_lagen - laag).Name.ToLower = "default" Then GoTo overslaan
                     If LayerNamen.Item(aantal_lagen - laag).IsEmpty = True Then
                         Try
                             LayerNamen.Item(aantal_lagen - laag).Delete()
