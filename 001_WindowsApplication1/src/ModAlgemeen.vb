@@ -28,13 +28,15 @@ Module ModAlgemeen
 
         XL_connect()
 
+        Try
+            BenodigdeLagenAanmaken()
 
-        BenodigdeLagenAanmaken()
+            ItemsVerplaatsen()
+            LegenlayersWeg()
 
-        ItemsVerplaatsen()
-        LegenlayersWeg()
-
-        XL_disconnect()
+        Finally
+            XL_disconnect()
+        End Try
         SplashScreen2.Visible = False
 
     End Sub
@@ -68,7 +70,12 @@ Module ModAlgemeen
     Public Sub XL_connect()
         XLApp = CreateObject("Excel.Application")
         ' The settings workbook must sit in the program folder under the name instellingen.xls.
-        XLFile = XLApp.Workbooks.Open(System.Windows.Forms.Application.StartupPath & "\instellingen.xls")
+        Try
+            XLFile = XLApp.Workbooks.Open(System.Windows.Forms.Application.StartupPath & "\instellingen.xls")
+        Catch
+            XLApp.Quit()
+            Throw
+        End Try
         ' Only the first worksheet is read.
         XLSheet = XLFile.Worksheets(1)
         XLApp.Visible = False
@@ -610,7 +617,7 @@ Einde:
                         Blocks.Item(i).Layer = "Default"
                     Next
 
-                Case "CenterMarks"
+                Case "Centermarks"
                     Dim i As Integer
                     For i = 1 To CenterMarks.Count
                         CenterMarks.Item(i).Layer = "Default"
