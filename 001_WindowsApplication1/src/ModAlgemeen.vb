@@ -400,10 +400,10 @@ overslaan:
 
         LayerNamen = SE_sheet.Layers
 
-        ' The match on Temp is case-sensitive, so a layer named "TEMP" leads to a second layer
-        ' being added.
+        ' The match on Temp ignores case, so a layer upper-cased to "TEMP" is found and no
+        ' second layer is added.
         For Each TijdelijkeLaag In LayerNamen
-            If TijdelijkeLaag.Name = Temp Then
+            If TijdelijkeLaag.Name.ToLower = Temp.ToLower Then
                 TijdelijkeLaagBestaat = True
             End If
         Next

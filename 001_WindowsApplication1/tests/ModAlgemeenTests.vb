@@ -118,6 +118,20 @@ Public Class ModAlgemeenTests
         Assert.Equal({"Default", "Dims", "Temp"}, LayerNames(draft))
     End Sub
 
+    <Fact>
+    Public Sub ItemsAAAVerplaatsenFindsTheTempLayerWhateverItsCase()
+        Connect(<document kind="Draft">
+                    <sheet name="Sheet1" active="true">
+                        <layer name="DEFAULT"/>
+                        <layer name="TEMP"/>
+                    </sheet>
+                </document>, "rules.xls")
+        ItemsAAAVerplaatsen()
+
+        ' BenodigdeLagenAanmaken upper-cases every layer, Temp too.
+        Assert.Equal({"DEFAULT", "TEMP"}, LayerNames(XElement.Load(DraftFile)))
+    End Sub
+
     ''' <summary>
     ''' What main does before BenodigdeLagenAanmaken: attaches to Solid Edge, with the draft written for
     ''' the stand-in to read, and opens the settings, here a workbook from beside the tests.
