@@ -133,12 +133,12 @@ namespace SolidEdgeFramework {
                 tempSinkHelper = new SolidEdgeFramework.ISEAddInEvents_SinkHelper();
                 int tempCookie;
                 // If Advise throws, the sink is never stored, and the list stays as it was.
-                this.m_ConnectionPoint.Advise(((object)(tempSinkHelper)), out tempCookie);
+                this.m_ConnectionPoint.Advise(tempSinkHelper, out tempCookie);
                 tempSinkHelper.m_dwCookie = tempCookie;
                 // The delegate is set only after Advise returns. A callback that arrives in
                 // between finds no delegate and does nothing.
                 tempSinkHelper.m_OnCommandDelegate = a;
-                this.m_aEventSinkHelpers.Add(((object)(tempSinkHelper)));
+                this.m_aEventSinkHelpers.Add(tempSinkHelper);
             }
         }
         
@@ -167,7 +167,7 @@ namespace SolidEdgeFramework {
                             // list is now empty. Only then is the connection point released and
                             // both fields nulled, which lets the next add reconnect.
                             if ((tempCount <= 1)) {
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(((object)(this.m_ConnectionPoint)));
+                                System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                 this.m_ConnectionPoint = null;
                                 this.m_aEventSinkHelpers = null;
                             }
@@ -189,10 +189,10 @@ namespace SolidEdgeFramework {
                 }
                 tempSinkHelper = new SolidEdgeFramework.ISEAddInEvents_SinkHelper();
                 int tempCookie;
-                this.m_ConnectionPoint.Advise(((object)(tempSinkHelper)), out tempCookie);
+                this.m_ConnectionPoint.Advise(tempSinkHelper, out tempCookie);
                 tempSinkHelper.m_dwCookie = tempCookie;
                 tempSinkHelper.m_OnCommandHelpDelegate = a;
-                this.m_aEventSinkHelpers.Add(((object)(tempSinkHelper)));
+                this.m_aEventSinkHelpers.Add(tempSinkHelper);
             }
         }
         
@@ -213,7 +213,7 @@ namespace SolidEdgeFramework {
                             this.m_aEventSinkHelpers.RemoveAt(i);
                             this.m_ConnectionPoint.Unadvise(tempISEAddInEvents_SinkHelper.m_dwCookie);
                             if ((tempCount <= 1)) {
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(((object)(this.m_ConnectionPoint)));
+                                System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                 this.m_ConnectionPoint = null;
                                 this.m_aEventSinkHelpers = null;
                             }
@@ -235,10 +235,10 @@ namespace SolidEdgeFramework {
                 }
                 tempSinkHelper = new SolidEdgeFramework.ISEAddInEvents_SinkHelper();
                 int tempCookie;
-                this.m_ConnectionPoint.Advise(((object)(tempSinkHelper)), out tempCookie);
+                this.m_ConnectionPoint.Advise(tempSinkHelper, out tempCookie);
                 tempSinkHelper.m_dwCookie = tempCookie;
                 tempSinkHelper.m_OnCommandUpdateUIDelegate = a;
-                this.m_aEventSinkHelpers.Add(((object)(tempSinkHelper)));
+                this.m_aEventSinkHelpers.Add(tempSinkHelper);
             }
         }
         
@@ -259,7 +259,7 @@ namespace SolidEdgeFramework {
                             this.m_aEventSinkHelpers.RemoveAt(i);
                             this.m_ConnectionPoint.Unadvise(tempISEAddInEvents_SinkHelper.m_dwCookie);
                             if ((tempCount <= 1)) {
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(((object)(this.m_ConnectionPoint)));
+                                System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                 this.m_ConnectionPoint = null;
                                 this.m_aEventSinkHelpers = null;
                             }
@@ -379,10 +379,10 @@ namespace SolidEdgeFramework {
                 }
                 tempSinkHelper = new SolidEdgeFramework.ISEECEvents_SinkHelper();
                 int tempCookie;
-                this.m_ConnectionPoint.Advise(((object)(tempSinkHelper)), out tempCookie);
+                this.m_ConnectionPoint.Advise(tempSinkHelper, out tempCookie);
                 tempSinkHelper.m_dwCookie = tempCookie;
                 tempSinkHelper.m_SEEC_IsPreCPDEventSupportedDelegate = a;
-                this.m_aEventSinkHelpers.Add(((object)(tempSinkHelper)));
+                this.m_aEventSinkHelpers.Add(tempSinkHelper);
             }
         }
         
@@ -404,7 +404,7 @@ namespace SolidEdgeFramework {
                             this.m_aEventSinkHelpers.RemoveAt(i);
                             this.m_ConnectionPoint.Unadvise(tempISEECEvents_SinkHelper.m_dwCookie);
                             if ((tempCount <= 1)) {
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(((object)(this.m_ConnectionPoint)));
+                                System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                 this.m_ConnectionPoint = null;
                                 this.m_aEventSinkHelpers = null;
                             }
@@ -426,10 +426,10 @@ namespace SolidEdgeFramework {
                 }
                 tempSinkHelper = new SolidEdgeFramework.ISEECEvents_SinkHelper();
                 int tempCookie;
-                this.m_ConnectionPoint.Advise(((object)(tempSinkHelper)), out tempCookie);
+                this.m_ConnectionPoint.Advise(tempSinkHelper, out tempCookie);
                 tempSinkHelper.m_dwCookie = tempCookie;
                 tempSinkHelper.m_SEEC_BeforeCPDDisplayDelegate = a;
-                this.m_aEventSinkHelpers.Add(((object)(tempSinkHelper)));
+                this.m_aEventSinkHelpers.Add(tempSinkHelper);
             }
         }
         
@@ -451,7 +451,7 @@ namespace SolidEdgeFramework {
                             this.m_aEventSinkHelpers.RemoveAt(i);
                             this.m_ConnectionPoint.Unadvise(tempISEECEvents_SinkHelper.m_dwCookie);
                             if ((tempCount <= 1)) {
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(((object)(this.m_ConnectionPoint)));
+                                System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                 this.m_ConnectionPoint = null;
                                 this.m_aEventSinkHelpers = null;
                             }

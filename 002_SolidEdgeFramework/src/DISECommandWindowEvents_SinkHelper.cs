@@ -6,7 +6,7 @@ namespace SolidEdgeFramework
 	/// Hidden from type library browsers, and reached by COM only through DISECommandWindowEvents.
 	/// </summary>
 	[global::System.Runtime.InteropServices.TypeLibType(
-		((global::System.Int16)(global::System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)))]
+		global::System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	[global::System.Runtime.InteropServices.ClassInterface(
 		global::System.Runtime.InteropServices.ClassInterfaceType.None)]
 
@@ -27,7 +27,7 @@ namespace SolidEdgeFramework
 		{
 			if (this.m_WindowProcDelegate != null)
 			{
-				this.m_WindowProcDelegate((object)(a), (object)(b), (System.Int32)(c), (System.Int32)(d), (System.Int32)(e), out f);
+				this.m_WindowProcDelegate(a, b, c, d, e, out f);
 			}
 		}
 
@@ -76,7 +76,7 @@ namespace SolidEdgeFramework
 		{
 			add
 			{
-				global::System.Threading.Monitor.Enter((object)(this));
+				global::System.Threading.Monitor.Enter(this);
 				try
 				{
 					if (this.m_ConnectionPoint == null)
@@ -85,19 +85,19 @@ namespace SolidEdgeFramework
 					}
 					global::SolidEdgeFramework.DISECommandWindowEvents_SinkHelper sh = new global::SolidEdgeFramework.DISECommandWindowEvents_SinkHelper();
 					global::System.Int32 dwCookie = ((global::System.Int32)(0));
-					this.m_ConnectionPoint.Advise((object)(sh), out dwCookie);
+					this.m_ConnectionPoint.Advise(sh, out dwCookie);
 					sh.m_dwCookie = dwCookie;
 					sh.m_WindowProcDelegate = value;
-					this.m_aEventSinkHelpers.Add((object)(sh));
+					this.m_aEventSinkHelpers.Add(sh);
 				}
 				finally
 				{
-					global::System.Threading.Monitor.Exit((object)(this));
+					global::System.Threading.Monitor.Exit(this);
 				}
 			}
 			remove
 			{
-				global::System.Threading.Monitor.Enter((object)(this));
+				global::System.Threading.Monitor.Enter(this);
 				try
 				{
 					if (this.m_aEventSinkHelpers != null)
@@ -112,7 +112,7 @@ namespace SolidEdgeFramework
 								do
 								{
 									global::SolidEdgeFramework.DISECommandWindowEvents_SinkHelper sh = (global::SolidEdgeFramework.DISECommandWindowEvents_SinkHelper)(this.m_aEventSinkHelpers[i]);
-									if (sh.m_WindowProcDelegate != null && sh.m_WindowProcDelegate.Equals((object)(value)) == true)
+									if (sh.m_WindowProcDelegate != null && sh.m_WindowProcDelegate.Equals(value) == true)
 									{
 										this.m_aEventSinkHelpers.RemoveAt(i);
 										this.m_ConnectionPoint.Unadvise(sh.m_dwCookie);
@@ -122,7 +122,7 @@ namespace SolidEdgeFramework
 										}
 										// No sinks left: release and null both fields so the next
 										// add runs Init.
-										global::System.Runtime.InteropServices.Marshal.ReleaseComObject((object)(this.m_ConnectionPoint));
+										global::System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
 										this.m_ConnectionPoint = null;
 										this.m_aEventSinkHelpers = null;
 										break;
@@ -136,7 +136,7 @@ namespace SolidEdgeFramework
 				}
 				finally
 				{
-					global::System.Threading.Monitor.Exit((object)(this));
+					global::System.Threading.Monitor.Exit(this);
 				}
 			}
 		}
@@ -151,8 +151,8 @@ namespace SolidEdgeFramework
 		/// </summary>
 		public void Dispose()
 		{
-			typeof(object).GetMethod("Finalize", global::System.Reflection.BindingFlags.Instance | global::System.Reflection.BindingFlags.NonPublic).Invoke((object)(this), null);
-			global::System.GC.SuppressFinalize((object)(this));
+			typeof(object).GetMethod("Finalize", global::System.Reflection.BindingFlags.Instance | global::System.Reflection.BindingFlags.NonPublic).Invoke(this, null);
+			global::System.GC.SuppressFinalize(this);
 		}
 
 		~DISECommandWindowEvents_EventProvider()

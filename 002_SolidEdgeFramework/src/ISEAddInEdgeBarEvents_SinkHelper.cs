@@ -8,7 +8,7 @@ namespace SolidEdgeFramework
 	[global::System.Runtime.InteropServices.ClassInterface(
 		global::System.Runtime.InteropServices.ClassInterfaceType.None)]
 	[global::System.Runtime.InteropServices.TypeLibType(
-		((global::System.Int16)(global::System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)))]
+		global::System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 
 	public sealed class ISEAddInEdgeBarEvents_SinkHelper : global::SolidEdgeFramework.ISEAddInEdgeBarEvents
 	{
@@ -25,7 +25,7 @@ namespace SolidEdgeFramework
 		{
 			if (this.m_AddPageDelegate != null)
 			{
-				this.m_AddPageDelegate((object)(a));
+				this.m_AddPageDelegate(a);
 			}
 		}
 
@@ -33,7 +33,7 @@ namespace SolidEdgeFramework
 		{
 			if (this.m_RemovePageDelegate != null)
 			{
-				this.m_RemovePageDelegate((object)(a));
+				this.m_RemovePageDelegate(a);
 			}
 		}
 
@@ -45,7 +45,7 @@ namespace SolidEdgeFramework
 		{
 			if (this.m_IsPageDisplayableDelegate != null)
 			{
-				this.m_IsPageDisplayableDelegate((object)(a), (System.String)(b), out c);
+				this.m_IsPageDisplayableDelegate(a, b, out c);
 			}
 		}
 

@@ -43,10 +43,10 @@ namespace SolidEdgeFramework
                 tmp = new global::SolidEdgeFramework.ISEApplicationV8AfterDocumentOpenEvent_SinkHelper();
                 // Until the next line runs, the sink's delegate is null, so any event raised in
                 // between is dropped.
-                m_ConnectionPoint.Advise((object)tmp, out cookie);
+                m_ConnectionPoint.Advise(tmp, out cookie);
                 tmp.m_dwCookie = cookie;
                 tmp.m_AfterDocumentOpenDelegate = handler;
-                m_aEventSinkHelpers.Add((object)tmp);
+                m_aEventSinkHelpers.Add(tmp);
             }
         }
 

@@ -7,7 +7,7 @@ namespace SolidEdgeFramework
 	/// through ISEAssemblyRecomputeEvents, the source interface it is advised on.
 	/// </summary>
 	[global::System.Runtime.InteropServices.TypeLibType(
-		((global::System.Int16)(global::System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)))]
+		global::System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	[global::System.Runtime.InteropServices.ClassInterface(
 		global::System.Runtime.InteropServices.ClassInterfaceType.None)]
 
@@ -36,7 +36,7 @@ namespace SolidEdgeFramework
 		{
 			if (this.m_BeforeRecomputeDelegate != null)
 			{
-				this.m_BeforeRecomputeDelegate((object)(a));
+				this.m_BeforeRecomputeDelegate(a);
 			}
 		}
 
@@ -44,7 +44,7 @@ namespace SolidEdgeFramework
 		{
 			if (this.m_AfterRecomputeDelegate != null)
 			{
-				this.m_AfterRecomputeDelegate((object)(a));
+				this.m_AfterRecomputeDelegate(a);
 			}
 		}
 
@@ -52,7 +52,7 @@ namespace SolidEdgeFramework
 		{
 			if (this.m_AfterAddDelegate != null)
 			{
-				this.m_AfterAddDelegate((object)(a), (object)(b), c);
+				this.m_AfterAddDelegate(a, b, c);
 			}
 		}
 
@@ -60,7 +60,7 @@ namespace SolidEdgeFramework
 		{
 			if (this.m_BeforeDeleteDelegate != null)
 			{
-				this.m_BeforeDeleteDelegate((object)(a), (object)(b), c);
+				this.m_BeforeDeleteDelegate(a, b, c);
 			}
 		}
 
@@ -68,7 +68,7 @@ namespace SolidEdgeFramework
 		{
 			if (this.m_AfterModifyDelegate != null)
 			{
-				this.m_AfterModifyDelegate((object)(a), (object)(b), c, d);
+				this.m_AfterModifyDelegate(a, b, c, d);
 			}
 		}
 
@@ -133,7 +133,7 @@ namespace SolidEdgeFramework
 			{
 				// Add and remove on all five events take this same lock, keeping the list, the
 				// connection point and Init consistent with each other.
-				global::System.Threading.Monitor.Enter((object)(this));
+				global::System.Threading.Monitor.Enter(this);
 				try
 				{
 					if (this.m_ConnectionPoint == null)
@@ -144,21 +144,21 @@ namespace SolidEdgeFramework
 					global::System.Int32 dwCookie = ((global::System.Int32)(0));
 					// Advise runs before the sink is stored. If it throws, nothing is recorded and
 					// finally still releases the lock.
-					this.m_ConnectionPoint.Advise((object)(sh), out dwCookie);
+					this.m_ConnectionPoint.Advise(sh, out dwCookie);
 					sh.m_dwCookie = dwCookie;
 					sh.m_BeforeRecomputeDelegate = value;
-					this.m_aEventSinkHelpers.Add((object)(sh));
+					this.m_aEventSinkHelpers.Add(sh);
 				}
 				finally
 				{
-					global::System.Threading.Monitor.Exit((object)(this));
+					global::System.Threading.Monitor.Exit(this);
 				}
 			}
 			// Removes only the first sink whose delegate equals value (same method and target). No
 			// match, or no list, leaves everything unchanged.
 			remove
 			{
-				global::System.Threading.Monitor.Enter((object)(this));
+				global::System.Threading.Monitor.Enter(this);
 				try
 				{
 					if (this.m_aEventSinkHelpers != null)
@@ -173,7 +173,7 @@ namespace SolidEdgeFramework
 								do
 								{
 									global::SolidEdgeFramework.ISEAssemblyRecomputeEvents_SinkHelper sh = (global::SolidEdgeFramework.ISEAssemblyRecomputeEvents_SinkHelper)(this.m_aEventSinkHelpers[i]);
-									if (sh.m_BeforeRecomputeDelegate != null && sh.m_BeforeRecomputeDelegate.Equals((object)(value)) == true)
+									if (sh.m_BeforeRecomputeDelegate != null && sh.m_BeforeRecomputeDelegate.Equals(value) == true)
 									{
 										this.m_aEventSinkHelpers.RemoveAt(i);
 										this.m_ConnectionPoint.Unadvise(sh.m_dwCookie);
@@ -186,7 +186,7 @@ namespace SolidEdgeFramework
 										// This was the last sink. Release the connection point and
 										// null both fields so the next add runs Init again.
 										// Example: count 1, match at i 0, both fields end up null.
-										global::System.Runtime.InteropServices.Marshal.ReleaseComObject((object)(this.m_ConnectionPoint));
+										global::System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
 										this.m_ConnectionPoint = null;
 										this.m_aEventSinkHelpers = null;
 										break;
@@ -200,7 +200,7 @@ namespace SolidEdgeFramework
 				}
 				finally
 				{
-					global::System.Threading.Monitor.Exit((object)(this));
+					global::System.Threading.Monitor.Exit(this);
 				}
 			}
 		}
@@ -212,7 +212,7 @@ namespace SolidEdgeFramework
 		{
 			add
 			{
-				global::System.Threading.Monitor.Enter((object)(this));
+				global::System.Threading.Monitor.Enter(this);
 				try
 				{
 					if (this.m_ConnectionPoint == null)
@@ -221,19 +221,19 @@ namespace SolidEdgeFramework
 					}
 					global::SolidEdgeFramework.ISEAssemblyRecomputeEvents_SinkHelper sh = new global::SolidEdgeFramework.ISEAssemblyRecomputeEvents_SinkHelper();
 					global::System.Int32 dwCookie = ((global::System.Int32)(0));
-					this.m_ConnectionPoint.Advise((object)(sh), out dwCookie);
+					this.m_ConnectionPoint.Advise(sh, out dwCookie);
 					sh.m_dwCookie = dwCookie;
 					sh.m_AfterRecomputeDelegate = value;
-					this.m_aEventSinkHelpers.Add((object)(sh));
+					this.m_aEventSinkHelpers.Add(sh);
 				}
 				finally
 				{
-					global::System.Threading.Monitor.Exit((object)(this));
+					global::System.Threading.Monitor.Exit(this);
 				}
 			}
 			remove
 			{
-				global::System.Threading.Monitor.Enter((object)(this));
+				global::System.Threading.Monitor.Enter(this);
 				try
 				{
 					if (this.m_aEventSinkHelpers != null)
@@ -246,7 +246,7 @@ namespace SolidEdgeFramework
 								do
 								{
 									global::SolidEdgeFramework.ISEAssemblyRecomputeEvents_SinkHelper sh = (global::SolidEdgeFramework.ISEAssemblyRecomputeEvents_SinkHelper)(this.m_aEventSinkHelpers[i]);
-									if (sh.m_AfterRecomputeDelegate != null && sh.m_AfterRecomputeDelegate.Equals((object)(value)) == true)
+									if (sh.m_AfterRecomputeDelegate != null && sh.m_AfterRecomputeDelegate.Equals(value) == true)
 									{
 										this.m_aEventSinkHelpers.RemoveAt(i);
 										this.m_ConnectionPoint.Unadvise(sh.m_dwCookie);
@@ -254,7 +254,7 @@ namespace SolidEdgeFramework
 										{
 											break;
 										}
-										global::System.Runtime.InteropServices.Marshal.ReleaseComObject((object)(this.m_ConnectionPoint));
+										global::System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
 										this.m_ConnectionPoint = null;
 										this.m_aEventSinkHelpers = null;
 										break;
@@ -268,7 +268,7 @@ namespace SolidEdgeFramework
 				}
 				finally
 				{
-					global::System.Threading.Monitor.Exit((object)(this));
+					global::System.Threading.Monitor.Exit(this);
 				}
 			}
 		}
@@ -280,7 +280,7 @@ namespace SolidEdgeFramework
 		{
 			add
 			{
-				global::System.Threading.Monitor.Enter((object)(this));
+				global::System.Threading.Monitor.Enter(this);
 				try
 				{
 					if (this.m_ConnectionPoint == null)
@@ -289,19 +289,19 @@ namespace SolidEdgeFramework
 					}
 					global::SolidEdgeFramework.ISEAssemblyRecomputeEvents_SinkHelper sh = new global::SolidEdgeFramework.ISEAssemblyRecomputeEvents_SinkHelper();
 					global::System.Int32 dwCookie = ((global::System.Int32)(0));
-					this.m_ConnectionPoint.Advise((object)(sh), out dwCookie);
+					this.m_ConnectionPoint.Advise(sh, out dwCookie);
 					sh.m_dwCookie = dwCookie;
 					sh.m_AfterAddDelegate = value;
-					this.m_aEventSinkHelpers.Add((object)(sh));
+					this.m_aEventSinkHelpers.Add(sh);
 				}
 				finally
 				{
-					global::System.Threading.Monitor.Exit((object)(this));
+					global::System.Threading.Monitor.Exit(this);
 				}
 			}
 			remove
 			{
-				global::System.Threading.Monitor.Enter((object)(this));
+				global::System.Threading.Monitor.Enter(this);
 				try
 				{
 					if (this.m_aEventSinkHelpers != null)
@@ -314,7 +314,7 @@ namespace SolidEdgeFramework
 								do
 								{
 									global::SolidEdgeFramework.ISEAssemblyRecomputeEvents_SinkHelper sh = (global::SolidEdgeFramework.ISEAssemblyRecomputeEvents_SinkHelper)(this.m_aEventSinkHelpers[i]);
-									if (sh.m_AfterAddDelegate != null && sh.m_AfterAddDelegate.Equals((object)(value)) == true)
+									if (sh.m_AfterAddDelegate != null && sh.m_AfterAddDelegate.Equals(value) == true)
 									{
 										this.m_aEventSinkHelpers.RemoveAt(i);
 										this.m_ConnectionPoint.Unadvise(sh.m_dwCookie);
@@ -322,7 +322,7 @@ namespace SolidEdgeFramework
 										{
 											break;
 										}
-										global::System.Runtime.InteropServices.Marshal.ReleaseComObject((object)(this.m_ConnectionPoint));
+										global::System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
 										this.m_ConnectionPoint = null;
 										this.m_aEventSinkHelpers = null;
 										break;
@@ -336,7 +336,7 @@ namespace SolidEdgeFramework
 				}
 				finally
 				{
-					global::System.Threading.Monitor.Exit((object)(this));
+					global::System.Threading.Monitor.Exit(this);
 				}
 			}
 		}
@@ -348,7 +348,7 @@ namespace SolidEdgeFramework
 		{
 			add
 			{
-				global::System.Threading.Monitor.Enter((object)(this));
+				global::System.Threading.Monitor.Enter(this);
 				try
 				{
 					if (this.m_ConnectionPoint == null)
@@ -357,19 +357,19 @@ namespace SolidEdgeFramework
 					}
 					global::SolidEdgeFramework.ISEAssemblyRecomputeEvents_SinkHelper sh = new global::SolidEdgeFramework.ISEAssemblyRecomputeEvents_SinkHelper();
 					global::System.Int32 dwCookie = ((global::System.Int32)(0));
-					this.m_ConnectionPoint.Advise((object)(sh), out dwCookie);
+					this.m_ConnectionPoint.Advise(sh, out dwCookie);
 					sh.m_dwCookie = dwCookie;
 					sh.m_BeforeDeleteDelegate = value;
-					this.m_aEventSinkHelpers.Add((object)(sh));
+					this.m_aEventSinkHelpers.Add(sh);
 				}
 				finally
 				{
-					global::System.Threading.Monitor.Exit((object)(this));
+					global::System.Threading.Monitor.Exit(this);
 				}
 			}
 			remove
 			{
-				global::System.Threading.Monitor.Enter((object)(this));
+				global::System.Threading.Monitor.Enter(this);
 				try
 				{
 					if (this.m_aEventSinkHelpers != null)
@@ -382,7 +382,7 @@ namespace SolidEdgeFramework
 								do
 								{
 									global::SolidEdgeFramework.ISEAssemblyRecomputeEvents_SinkHelper sh = (global::SolidEdgeFramework.ISEAssemblyRecomputeEvents_SinkHelper)(this.m_aEventSinkHelpers[i]);
-									if (sh.m_BeforeDeleteDelegate != null && sh.m_BeforeDeleteDelegate.Equals((object)(value)) == true)
+									if (sh.m_BeforeDeleteDelegate != null && sh.m_BeforeDeleteDelegate.Equals(value) == true)
 									{
 										this.m_aEventSinkHelpers.RemoveAt(i);
 										this.m_ConnectionPoint.Unadvise(sh.m_dwCookie);
@@ -390,7 +390,7 @@ namespace SolidEdgeFramework
 										{
 											break;
 										}
-										global::System.Runtime.InteropServices.Marshal.ReleaseComObject((object)(this.m_ConnectionPoint));
+										global::System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
 										this.m_ConnectionPoint = null;
 										this.m_aEventSinkHelpers = null;
 										break;
@@ -404,7 +404,7 @@ namespace SolidEdgeFramework
 				}
 				finally
 				{
-					global::System.Threading.Monitor.Exit((object)(this));
+					global::System.Threading.Monitor.Exit(this);
 				}
 			}
 		}
@@ -417,7 +417,7 @@ namespace SolidEdgeFramework
 		{
 			add
 			{
-				global::System.Threading.Monitor.Enter((object)(this));
+				global::System.Threading.Monitor.Enter(this);
 				try
 				{
 					if (this.m_ConnectionPoint == null)
@@ -426,19 +426,19 @@ namespace SolidEdgeFramework
 					}
 					global::SolidEdgeFramework.ISEAssemblyRecomputeEvents_SinkHelper sh = new global::SolidEdgeFramework.ISEAssemblyRecomputeEvents_SinkHelper();
 					global::System.Int32 dwCookie = ((global::System.Int32)(0));
-					this.m_ConnectionPoint.Advise((object)(sh), out dwCookie);
+					this.m_ConnectionPoint.Advise(sh, out dwCookie);
 					sh.m_dwCookie = dwCookie;
 					sh.m_AfterModifyDelegate = value;
-					this.m_aEventSinkHelpers.Add((object)(sh));
+					this.m_aEventSinkHelpers.Add(sh);
 				}
 				finally
 				{
-					global::System.Threading.Monitor.Exit((object)(this));
+					global::System.Threading.Monitor.Exit(this);
 				}
 			}
 			remove
 			{
-				global::System.Threading.Monitor.Enter((object)(this));
+				global::System.Threading.Monitor.Enter(this);
 				try
 				{
 					if (this.m_aEventSinkHelpers != null)
@@ -451,7 +451,7 @@ namespace SolidEdgeFramework
 								do
 								{
 									global::SolidEdgeFramework.ISEAssemblyRecomputeEvents_SinkHelper sh = (global::SolidEdgeFramework.ISEAssemblyRecomputeEvents_SinkHelper)(this.m_aEventSinkHelpers[i]);
-									if (sh.m_AfterModifyDelegate != null && sh.m_AfterModifyDelegate.Equals((object)(value)) == true)
+									if (sh.m_AfterModifyDelegate != null && sh.m_AfterModifyDelegate.Equals(value) == true)
 									{
 										this.m_aEventSinkHelpers.RemoveAt(i);
 										this.m_ConnectionPoint.Unadvise(sh.m_dwCookie);
@@ -459,7 +459,7 @@ namespace SolidEdgeFramework
 										{
 											break;
 										}
-										global::System.Runtime.InteropServices.Marshal.ReleaseComObject((object)(this.m_ConnectionPoint));
+										global::System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
 										this.m_ConnectionPoint = null;
 										this.m_aEventSinkHelpers = null;
 										break;
@@ -473,7 +473,7 @@ namespace SolidEdgeFramework
 				}
 				finally
 				{
-					global::System.Threading.Monitor.Exit((object)(this));
+					global::System.Threading.Monitor.Exit(this);
 				}
 			}
 		}
@@ -493,8 +493,8 @@ namespace SolidEdgeFramework
 		/// </summary>
 		public void Dispose()
 		{
-			typeof(object).GetMethod("Finalize", global::System.Reflection.BindingFlags.Instance | global::System.Reflection.BindingFlags.NonPublic).Invoke((object)(this), null);
-			global::System.GC.SuppressFinalize((object)(this));
+			typeof(object).GetMethod("Finalize", global::System.Reflection.BindingFlags.Instance | global::System.Reflection.BindingFlags.NonPublic).Invoke(this, null);
+			global::System.GC.SuppressFinalize(this);
 		}
 
 		~ISEAssemblyRecomputeEvents_EventProvider()

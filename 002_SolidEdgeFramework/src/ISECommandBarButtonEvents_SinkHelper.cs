@@ -7,7 +7,7 @@ namespace SolidEdgeFramework
 	/// ISECommandBarButtonEvents.
 	/// </summary>
 	[global::System.Runtime.InteropServices.TypeLibType(
-		((global::System.Int16)(global::System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)))]
+		global::System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
 	[global::System.Runtime.InteropServices.ClassInterface(
 		global::System.Runtime.InteropServices.ClassInterfaceType.None)]
 
@@ -41,7 +41,7 @@ namespace SolidEdgeFramework
 		{
 			if (this.m_HelpDelegate != null)
 			{
-				this.m_HelpDelegate((System.Int32)(a), (System.Int32)(b));
+				this.m_HelpDelegate(a, b);
 			}
 		}
 
@@ -104,7 +104,7 @@ namespace SolidEdgeFramework
 		{
 			add
 			{
-				global::System.Threading.Monitor.Enter((object)(this));
+				global::System.Threading.Monitor.Enter(this);
 				try
 				{
 					if (this.m_ConnectionPoint == null)
@@ -113,19 +113,19 @@ namespace SolidEdgeFramework
 					}
 					global::SolidEdgeFramework.ISECommandBarButtonEvents_SinkHelper sh = new global::SolidEdgeFramework.ISECommandBarButtonEvents_SinkHelper();
 					global::System.Int32 dwCookie = ((global::System.Int32)(0));
-					this.m_ConnectionPoint.Advise((object)(sh), out dwCookie);
+					this.m_ConnectionPoint.Advise(sh, out dwCookie);
 					sh.m_dwCookie = dwCookie;
 					sh.m_ClickDelegate = value;
-					this.m_aEventSinkHelpers.Add((object)(sh));
+					this.m_aEventSinkHelpers.Add(sh);
 				}
 				finally
 				{
-					global::System.Threading.Monitor.Exit((object)(this));
+					global::System.Threading.Monitor.Exit(this);
 				}
 			}
 			remove
 			{
-				global::System.Threading.Monitor.Enter((object)(this));
+				global::System.Threading.Monitor.Enter(this);
 				try
 				{
 					// A null list means nothing is subscribed, so remove does nothing.
@@ -140,7 +140,7 @@ namespace SolidEdgeFramework
 								do
 								{
 									global::SolidEdgeFramework.ISECommandBarButtonEvents_SinkHelper sh = (global::SolidEdgeFramework.ISECommandBarButtonEvents_SinkHelper)(this.m_aEventSinkHelpers[i]);
-									if (sh.m_ClickDelegate != null && sh.m_ClickDelegate.Equals((object)(value)) == true)
+									if (sh.m_ClickDelegate != null && sh.m_ClickDelegate.Equals(value) == true)
 									{
 										this.m_aEventSinkHelpers.RemoveAt(i);
 										this.m_ConnectionPoint.Unadvise(sh.m_dwCookie);
@@ -152,7 +152,7 @@ namespace SolidEdgeFramework
 										}
 										// Last sink gone: release the connection point and reset
 										// both fields so a later add re-initialises.
-										global::System.Runtime.InteropServices.Marshal.ReleaseComObject((object)(this.m_ConnectionPoint));
+										global::System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
 										this.m_ConnectionPoint = null;
 										this.m_aEventSinkHelpers = null;
 										break;
@@ -166,7 +166,7 @@ namespace SolidEdgeFramework
 				}
 				finally
 				{
-					global::System.Threading.Monitor.Exit((object)(this));
+					global::System.Threading.Monitor.Exit(this);
 				}
 			}
 		}
@@ -178,7 +178,7 @@ namespace SolidEdgeFramework
 		{
 			add
 			{
-				global::System.Threading.Monitor.Enter((object)(this));
+				global::System.Threading.Monitor.Enter(this);
 				try
 				{
 					if (this.m_ConnectionPoint == null)
@@ -187,19 +187,19 @@ namespace SolidEdgeFramework
 					}
 					global::SolidEdgeFramework.ISECommandBarButtonEvents_SinkHelper sh = new global::SolidEdgeFramework.ISECommandBarButtonEvents_SinkHelper();
 					global::System.Int32 dwCookie = ((global::System.Int32)(0));
-					this.m_ConnectionPoint.Advise((object)(sh), out dwCookie);
+					this.m_ConnectionPoint.Advise(sh, out dwCookie);
 					sh.m_dwCookie = dwCookie;
 					sh.m_HelpDelegate = value;
-					this.m_aEventSinkHelpers.Add((object)(sh));
+					this.m_aEventSinkHelpers.Add(sh);
 				}
 				finally
 				{
-					global::System.Threading.Monitor.Exit((object)(this));
+					global::System.Threading.Monitor.Exit(this);
 				}
 			}
 			remove
 			{
-				global::System.Threading.Monitor.Enter((object)(this));
+				global::System.Threading.Monitor.Enter(this);
 				try
 				{
 					if (this.m_aEventSinkHelpers != null)
@@ -212,7 +212,7 @@ namespace SolidEdgeFramework
 								do
 								{
 									global::SolidEdgeFramework.ISECommandBarButtonEvents_SinkHelper sh = (global::SolidEdgeFramework.ISECommandBarButtonEvents_SinkHelper)(this.m_aEventSinkHelpers[i]);
-									if (sh.m_HelpDelegate != null && sh.m_HelpDelegate.Equals((object)(value)) == true)
+									if (sh.m_HelpDelegate != null && sh.m_HelpDelegate.Equals(value) == true)
 									{
 										this.m_aEventSinkHelpers.RemoveAt(i);
 										this.m_ConnectionPoint.Unadvise(sh.m_dwCookie);
@@ -220,7 +220,7 @@ namespace SolidEdgeFramework
 										{
 											break;
 										}
-										global::System.Runtime.InteropServices.Marshal.ReleaseComObject((object)(this.m_ConnectionPoint));
+										global::System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
 										this.m_ConnectionPoint = null;
 										this.m_aEventSinkHelpers = null;
 										break;
@@ -234,7 +234,7 @@ namespace SolidEdgeFramework
 				}
 				finally
 				{
-					global::System.Threading.Monitor.Exit((object)(this));
+					global::System.Threading.Monitor.Exit(this);
 				}
 			}
 		}
@@ -246,7 +246,7 @@ namespace SolidEdgeFramework
 		{
 			add
 			{
-				global::System.Threading.Monitor.Enter((object)(this));
+				global::System.Threading.Monitor.Enter(this);
 				try
 				{
 					if (this.m_ConnectionPoint == null)
@@ -255,19 +255,19 @@ namespace SolidEdgeFramework
 					}
 					global::SolidEdgeFramework.ISECommandBarButtonEvents_SinkHelper sh = new global::SolidEdgeFramework.ISECommandBarButtonEvents_SinkHelper();
 					global::System.Int32 dwCookie = ((global::System.Int32)(0));
-					this.m_ConnectionPoint.Advise((object)(sh), out dwCookie);
+					this.m_ConnectionPoint.Advise(sh, out dwCookie);
 					sh.m_dwCookie = dwCookie;
 					sh.m_UpdateUIDelegate = value;
-					this.m_aEventSinkHelpers.Add((object)(sh));
+					this.m_aEventSinkHelpers.Add(sh);
 				}
 				finally
 				{
-					global::System.Threading.Monitor.Exit((object)(this));
+					global::System.Threading.Monitor.Exit(this);
 				}
 			}
 			remove
 			{
-				global::System.Threading.Monitor.Enter((object)(this));
+				global::System.Threading.Monitor.Enter(this);
 				try
 				{
 					if (this.m_aEventSinkHelpers != null)
@@ -280,7 +280,7 @@ namespace SolidEdgeFramework
 								do
 								{
 									global::SolidEdgeFramework.ISECommandBarButtonEvents_SinkHelper sh = (global::SolidEdgeFramework.ISECommandBarButtonEvents_SinkHelper)(this.m_aEventSinkHelpers[i]);
-									if (sh.m_UpdateUIDelegate != null && sh.m_UpdateUIDelegate.Equals((object)(value)) == true)
+									if (sh.m_UpdateUIDelegate != null && sh.m_UpdateUIDelegate.Equals(value) == true)
 									{
 										this.m_aEventSinkHelpers.RemoveAt(i);
 										this.m_ConnectionPoint.Unadvise(sh.m_dwCookie);
@@ -288,7 +288,7 @@ namespace SolidEdgeFramework
 										{
 											break;
 										}
-										global::System.Runtime.InteropServices.Marshal.ReleaseComObject((object)(this.m_ConnectionPoint));
+										global::System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
 										this.m_ConnectionPoint = null;
 										this.m_aEventSinkHelpers = null;
 										break;
@@ -302,7 +302,7 @@ namespace SolidEdgeFramework
 				}
 				finally
 				{
-					global::System.Threading.Monitor.Exit((object)(this));
+					global::System.Threading.Monitor.Exit(this);
 				}
 			}
 		}
@@ -321,8 +321,8 @@ namespace SolidEdgeFramework
 		/// </summary>
 		public void Dispose()
 		{
-			typeof(object).GetMethod("Finalize", global::System.Reflection.BindingFlags.Instance | global::System.Reflection.BindingFlags.NonPublic).Invoke((object)(this), null);
-			global::System.GC.SuppressFinalize((object)(this));
+			typeof(object).GetMethod("Finalize", global::System.Reflection.BindingFlags.Instance | global::System.Reflection.BindingFlags.NonPublic).Invoke(this, null);
+			global::System.GC.SuppressFinalize(this);
 		}
 
 		~ISECommandBarButtonEvents_EventProvider()

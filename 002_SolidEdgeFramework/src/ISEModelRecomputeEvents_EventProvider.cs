@@ -59,12 +59,12 @@ namespace SolidEdgeFramework
                 tmp = new global::SolidEdgeFramework.ISEModelRecomputeEvents_SinkHelper();
                 // Advise comes before the helper is stored. If it throws, nothing is added to the
                 // list and there is no cookie to undo.
-                m_ConnectionPoint.Advise((object)tmp, out cookie);
+                m_ConnectionPoint.Advise(tmp, out cookie);
                 tmp.m_dwCookie = cookie;
                 tmp.m_BeforeRecomputeDelegate = handler;
                 // Only listed helpers can be found by remove, which needs the cookie saved above
                 // to Unadvise.
-                m_aEventSinkHelpers.Add((object)tmp);
+                m_aEventSinkHelpers.Add(tmp);
             }
         }
 
@@ -121,10 +121,10 @@ namespace SolidEdgeFramework
                 global::SolidEdgeFramework.ISEModelRecomputeEvents_SinkHelper tmp = null;
                 int cookie = 0;
                 tmp = new global::SolidEdgeFramework.ISEModelRecomputeEvents_SinkHelper();
-                m_ConnectionPoint.Advise((object)tmp, out cookie);
+                m_ConnectionPoint.Advise(tmp, out cookie);
                 tmp.m_dwCookie = cookie;
                 tmp.m_AfterFeatureIsAddedDelegate = handler;
-                m_aEventSinkHelpers.Add((object)tmp);
+                m_aEventSinkHelpers.Add(tmp);
             }
         }
 
@@ -170,10 +170,10 @@ namespace SolidEdgeFramework
                 global::SolidEdgeFramework.ISEModelRecomputeEvents_SinkHelper tmp = null;
                 int cookie = 0;
                 tmp = new global::SolidEdgeFramework.ISEModelRecomputeEvents_SinkHelper();
-                m_ConnectionPoint.Advise((object)tmp, out cookie);
+                m_ConnectionPoint.Advise(tmp, out cookie);
                 tmp.m_dwCookie = cookie;
                 tmp.m_BeforeFeatureIsDeletedDelegate = handler;
-                m_aEventSinkHelpers.Add((object)tmp);
+                m_aEventSinkHelpers.Add(tmp);
             }
         }
 
@@ -215,10 +215,10 @@ namespace SolidEdgeFramework
                 global::SolidEdgeFramework.ISEModelRecomputeEvents_SinkHelper tmp = null;
                 int cookie = 0;
                 tmp = new global::SolidEdgeFramework.ISEModelRecomputeEvents_SinkHelper();
-                m_ConnectionPoint.Advise((object)tmp, out cookie);
+                m_ConnectionPoint.Advise(tmp, out cookie);
                 tmp.m_dwCookie = cookie;
                 tmp.m_AfterFeatureIsModifiedDelegate = handler;
-                m_aEventSinkHelpers.Add((object)tmp);
+                m_aEventSinkHelpers.Add(tmp);
             }
         }
 
@@ -260,10 +260,10 @@ namespace SolidEdgeFramework
                 global::SolidEdgeFramework.ISEModelRecomputeEvents_SinkHelper tmp = null;
                 int cookie = 0;
                 tmp = new global::SolidEdgeFramework.ISEModelRecomputeEvents_SinkHelper();
-                m_ConnectionPoint.Advise((object)tmp, out cookie);
+                m_ConnectionPoint.Advise(tmp, out cookie);
                 tmp.m_dwCookie = cookie;
                 tmp.m_AfterRecomputeDelegate = handler;
-                m_aEventSinkHelpers.Add((object)tmp);
+                m_aEventSinkHelpers.Add(tmp);
             }
         }
 
@@ -305,10 +305,10 @@ namespace SolidEdgeFramework
                 global::SolidEdgeFramework.ISEModelRecomputeEvents_SinkHelper tmp = null;
                 int cookie = 0;
                 tmp = new global::SolidEdgeFramework.ISEModelRecomputeEvents_SinkHelper();
-                m_ConnectionPoint.Advise((object)tmp, out cookie);
+                m_ConnectionPoint.Advise(tmp, out cookie);
                 tmp.m_dwCookie = cookie;
                 tmp.m_BeforeModelIsDeletedDelegate = handler;
-                m_aEventSinkHelpers.Add((object)tmp);
+                m_aEventSinkHelpers.Add(tmp);
             }
         }
 
