@@ -92,7 +92,7 @@ namespace SolidEdgeFramework {
             System.Runtime.InteropServices.ComTypes.IConnectionPoint tempConnectionPoint = null;
             // Identifies the outgoing event interface whose connection point is requested from the
             // container.
-            System.Guid tempNullableGuid = new System.Guid(new byte[] {
+            System.Guid connectionPointGuid = new System.Guid(new byte[] {
                         68,
                         146,
                         83,
@@ -111,8 +111,8 @@ namespace SolidEdgeFramework {
                         2});
             // A failure HRESULT here surfaces as an exception before either field is assigned. The
             // provider then stays unconnected, and the next add tries again.
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref tempNullableGuid, out tempConnectionPoint);
-            this.m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(tempConnectionPoint));
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref connectionPointGuid, out tempConnectionPoint);
+            this.m_ConnectionPoint = tempConnectionPoint;
             // A fresh, empty list. Any sinks from an earlier connection were all removed before it
             // was released.
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
@@ -346,7 +346,7 @@ namespace SolidEdgeFramework {
         /// </summary>
         private void Init() {
             System.Runtime.InteropServices.ComTypes.IConnectionPoint tempConnectionPoint = null;
-            System.Guid tempNullableGuid = new System.Guid(new byte[] {
+            System.Guid connectionPointGuid = new System.Guid(new byte[] {
                         190,
                         81,
                         219,
@@ -363,8 +363,8 @@ namespace SolidEdgeFramework {
                         246,
                         165,
                         190});
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref tempNullableGuid, out tempConnectionPoint);
-            this.m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(tempConnectionPoint));
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref connectionPointGuid, out tempConnectionPoint);
+            this.m_ConnectionPoint = tempConnectionPoint;
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
         

@@ -631,7 +631,7 @@ namespace SolidEdgeFramework
             // Throws from the first add call if the container does not expose this outgoing
             // interface.
             m_ConnectionPointContainer.FindConnectionPoint(ref connectionPointGuid, out tempConnectionPoint);
-            m_ConnectionPoint = (IConnectionPoint)tempConnectionPoint;
+            m_ConnectionPoint = tempConnectionPoint;
             // A fresh list replaces any earlier one. This is safe because Init only runs after the
             // last remove cleared both fields.
             m_aEventSinkHelpers = new ArrayList(); 
@@ -1082,7 +1082,7 @@ namespace SolidEdgeFramework
                 2
             });
             m_ConnectionPointContainer.FindConnectionPoint(ref connectionPointGuid, out tempConnectionPoint);
-            m_ConnectionPoint = (IConnectionPoint)tempConnectionPoint;
+            m_ConnectionPoint = tempConnectionPoint;
             m_aEventSinkHelpers = new ArrayList();
         }
 
@@ -1235,7 +1235,7 @@ namespace SolidEdgeFramework
                 153
             });
             m_ConnectionPointContainer.FindConnectionPoint(ref connectionPointGuid, out tempConnectionPoint);
-            m_ConnectionPoint = (IConnectionPoint)tempConnectionPoint;
+            m_ConnectionPoint = tempConnectionPoint;
             m_aEventSinkHelpers = new ArrayList(); 
         }
 
@@ -1387,7 +1387,7 @@ namespace SolidEdgeFramework
                 72
             });
             m_ConnectionPointContainer.FindConnectionPoint(ref connectionPointGuid, out tempConnectionPoint);
-            m_ConnectionPoint = (IConnectionPoint)tempConnectionPoint;
+            m_ConnectionPoint = tempConnectionPoint;
             m_aEventSinkHelpers = new ArrayList();            
         }
 
@@ -1532,7 +1532,7 @@ namespace SolidEdgeFramework
                 203
             });
             m_ConnectionPointContainer.FindConnectionPoint(ref connectionPointGuid, out tempConnectionPoint);
-            m_ConnectionPoint = (IConnectionPoint)tempConnectionPoint;
+            m_ConnectionPoint = tempConnectionPoint;
             m_aEventSinkHelpers = new ArrayList();
         }
 

@@ -82,7 +82,7 @@ namespace SolidEdgeFramework
             // HRESULT surfaces as an exception. That leaves m_ConnectionPoint null, so the next
             // add runs Init again.
             m_ConnectionPointContainer.FindConnectionPoint(ref iid, out cp);
-            m_ConnectionPoint = (IConnectionPoint)cp;
+            m_ConnectionPoint = cp;
 
             //
             // Create an array to hold all of the SinkHelpers that will be 
@@ -359,7 +359,7 @@ namespace SolidEdgeFramework
             // Lookup is by the source interface IID. A failure surfaces as an exception and leaves
             // both fields null, so the next add retries Init.
             m_ConnectionPointContainer.FindConnectionPoint(ref iid, out cp);
-            m_ConnectionPoint = (IConnectionPoint)cp;
+            m_ConnectionPoint = cp;
 
             //
             // Create an array to hold all of the SinkHelpers that will be 
@@ -836,7 +836,7 @@ namespace SolidEdgeFramework
             // Lookup is by this interface's own IID. A failure leaves both fields null, so the
             // next add retries.
             m_ConnectionPointContainer.FindConnectionPoint(ref iid, out cp);
-            m_ConnectionPoint = (IConnectionPoint)cp;
+            m_ConnectionPoint = cp;
 
             //
             // Create an array to hold all of the SinkHelpers that will be 

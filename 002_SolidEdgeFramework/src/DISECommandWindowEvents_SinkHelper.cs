@@ -59,12 +59,12 @@ namespace SolidEdgeFramework
 		{
 			global::System.Runtime.InteropServices.ComTypes.IConnectionPoint pCP = null;
 			global::System.Guid g;
-			g = new System.Guid(new System.Byte[] { (System.Byte)69, (System.Byte)222, (System.Byte)119, (System.Byte)59, 
-				(System.Byte)62, (System.Byte)107, (System.Byte)209, (System.Byte)17, (System.Byte)145, 
-				(System.Byte)158, (System.Byte)8, (System.Byte)0, (System.Byte)54, (System.Byte)1, 
-				(System.Byte)190, (System.Byte)33 });
+			g = new System.Guid(new System.Byte[] { 69, 222, 119, 59, 
+				62, 107, 209, 17, 145, 
+				158, 8, 0, 54, 1, 
+				190, 33 });
 			this.m_ConnectionPointContainer.FindConnectionPoint(ref g, out pCP);
-			this.m_ConnectionPoint = ((global::System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pCP));
+			this.m_ConnectionPoint = pCP;
 			this.m_aEventSinkHelpers = new global::System.Collections.ArrayList();
 		}
 

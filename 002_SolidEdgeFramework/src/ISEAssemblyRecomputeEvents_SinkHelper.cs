@@ -114,12 +114,12 @@ namespace SolidEdgeFramework
 		{
 			global::System.Runtime.InteropServices.ComTypes.IConnectionPoint pCP = null;
 			global::System.Guid g;
-			g = new System.Guid(new System.Byte[] { (System.Byte)189, (System.Byte)247, (System.Byte)101, (System.Byte)248, 
-				(System.Byte)73, (System.Byte)141, (System.Byte)211, (System.Byte)17, (System.Byte)163, 
-				(System.Byte)230, (System.Byte)0, (System.Byte)4, (System.Byte)172, (System.Byte)150, 
-				(System.Byte)154, (System.Byte)93 });
+			g = new System.Guid(new System.Byte[] { 189, 247, 101, 248, 
+				73, 141, 211, 17, 163, 
+				230, 0, 4, 172, 150, 
+				154, 93 });
 			this.m_ConnectionPointContainer.FindConnectionPoint(ref g, out pCP);
-			this.m_ConnectionPoint = ((global::System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pCP));
+			this.m_ConnectionPoint = pCP;
 			this.m_aEventSinkHelpers = new global::System.Collections.ArrayList();
 		}
 

@@ -87,12 +87,12 @@ namespace SolidEdgeFramework
 		{
 			global::System.Runtime.InteropServices.ComTypes.IConnectionPoint pCP = null;
 			global::System.Guid g;
-			g = new System.Guid(new System.Byte[] { (System.Byte)240, (System.Byte)49, (System.Byte)24, (System.Byte)90, 
-				(System.Byte)164, (System.Byte)157, (System.Byte)209, (System.Byte)17, (System.Byte)186, 
-				(System.Byte)152, (System.Byte)8, (System.Byte)0, (System.Byte)54, (System.Byte)35, 
-				(System.Byte)6, (System.Byte)2 });
+			g = new System.Guid(new System.Byte[] { 240, 49, 24, 90, 
+				164, 157, 209, 17, 186, 
+				152, 8, 0, 54, 35, 
+				6, 2 });
 			this.m_ConnectionPointContainer.FindConnectionPoint(ref g, out pCP);
-			this.m_ConnectionPoint = ((global::System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pCP));
+			this.m_ConnectionPoint = pCP;
 			this.m_aEventSinkHelpers = new global::System.Collections.ArrayList();
 		}
 

@@ -17,7 +17,7 @@ namespace SolidEdgeFramework
             
             m_ConnectionPointContainer.FindConnectionPoint(ref tempInterfaceIID, out tempConnectionPoint);
 
-            m_ConnectionPoint = (IConnectionPoint) tempConnectionPoint;
+            m_ConnectionPoint = tempConnectionPoint;
             // Each connection point gets a new list, which holds only sinks advised on that point.
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
