@@ -274,8 +274,8 @@ namespace SolidEdgeFramework {
         /// The cast throws InvalidCastException if the object is not a connection point container.
         /// No connection is made until the first add.
         /// </summary>
-        public ISEAddInEvents_EventProvider(object a) {
-            this.m_ConnectionPointContainer = ((System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(a));
+        public ISEAddInEvents_EventProvider(object container) {
+            this.m_ConnectionPointContainer = ((System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(container));
         }
         
         /// <summary>
@@ -466,8 +466,8 @@ namespace SolidEdgeFramework {
         /// The cast throws InvalidCastException if the object is not a connection point container.
         /// Connecting waits for the first add.
         /// </summary>
-        public ISEECEvents_EventProvider(object a) {
-            this.m_ConnectionPointContainer = ((System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(a));
+        public ISEECEvents_EventProvider(object container) {
+            this.m_ConnectionPointContainer = ((System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)(container));
         }
         
         /// <summary>

@@ -22,7 +22,7 @@ namespace SolidEdgeFramework
             System.Guid IID_ISEApplicationV8AfterDocumentOpenEvent;
             IID_ISEApplicationV8AfterDocumentOpenEvent = new System.Guid(new byte[] { 140, 176, 212, 124, 32, 253, 222, 77, 139, 59, 25, 212, 219, 18, 158, 222 });
             m_ConnectionPointContainer.FindConnectionPoint(ref IID_ISEApplicationV8AfterDocumentOpenEvent, out tmp);
-            m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)tmp;
+            m_ConnectionPoint = tmp;
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
 

@@ -35,7 +35,7 @@ namespace SolidEdgeFramework
             // The interface id built above selects which of the container's connection points to
             // use.
             m_ConnectionPointContainer.FindConnectionPoint(ref IID_ISEModelRecomputeEvents, out tmp);
-            m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)tmp;
+            m_ConnectionPoint = tmp;
             // A fresh list is made here, so anything stored before the last release is gone.
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
